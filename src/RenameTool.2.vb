@@ -384,8 +384,9 @@ Partial Public Class RenameTool
         QuellOrdner = tn.Tag
         TSSLdir.Text = QuellOrdner
         ReadFiles(QuellOrdner)
-        ' "D:\Filme\Neu" gives OrdnerName "Neu". A drive root such as "C:\" gives an empty name.
-        Dim tempname As String() = QuellOrdner.Split("\")
+        ' "D:\Filme\Neu" or "/filme/neu" gives the last folder name. A drive root such as "C:\"
+        ' gives an empty name.
+        Dim tempname As String() = QuellOrdner.Split("\"c, "/"c)
         OrdnerName = tempname(tempname.Length - 1)
         ' The preview belongs to the previous folder's files, so it is closed when the folder
         ' changes.

@@ -47,7 +47,7 @@ Partial Public Class RenameTool
     ''' The start folder begins as the program folder, with the trailing backslash included.
     ''' </summary>
     Dim StartUpPath As String = AppPath     ' Merker Startverzeichnis
-    Dim WebURL As String = "https://update.renvenor.de/rename/"
+    Dim WebURL As String = If(Environment.GetEnvironmentVariable("RENAMETOOL_UPDATE_URL"), "https://update.renvenor.de/rename/")
     Dim UpdateFileSizeEXE As Integer = 231000
 
     ''' <summary>
