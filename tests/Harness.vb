@@ -83,9 +83,13 @@ Friend Class Harness
         Return Directory.GetFiles(folder).Select(Function(p) Path.GetFileName(p)).OrderBy(Function(n) n, StringComparer.Ordinal).ToArray()
     End Function
 
-    ''' <summary>Raises a control's DoubleClick as a double click of the mouse does.</summary>
+    ''' <summary>Raises a control's event as the mouse or the keyboard does, e.g. "OnLeave".</summary>
+    Public Shared Sub Raise(c As Control, onEvent As String)
+        GetType(Control).GetMethod(onEvent, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(c, {EventArgs.Empty})
+    End Sub
+
     Public Shared Sub DoubleClick(c As Control)
-        GetType(Control).GetMethod("OnDoubleClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(c, {EventArgs.Empty})
+        Raise(c, "OnDoubleClick")
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose

@@ -112,7 +112,7 @@ Public Class RenameTests
     End Sub
 
     <Fact>
-    Public Sub RB9_RB10_CutFromTextAndDotsToSpaces()
+    Public Sub RB9_CutsFromTextKeepsExtension()
         Using h As New Harness()
             Dim dir = Prepare(h, "d", {"Film.German.DL.mkv", "Doku.German.srt"}, "Film.German.DL.mkv", "Doku.German.srt")
             h.Form.RB9.Checked = True
