@@ -10,9 +10,9 @@ Friend Class Harness
 
     Public ReadOnly Form As RenameTool
     Public ReadOnly Captions As New List(Of String)
+    ''' <summary>The messages of the boxes, read from Mono's MessageBoxForm.</summary>
+    Public ReadOnly Texts As New List(Of String)
     Public ReadOnly Answers As New Queue(Of DialogResult)
-    ''' <summary>Called with the caption while a box is still open, before it is answered.</summary>
-    Public OnBox As Action(Of String)
     Public ReadOnly Root As String = Path.Combine(Path.GetTempPath(), "rt-" & Guid.NewGuid().ToString("N"))
     Private WithEvents Ticker As New Timer With {.Interval = 50}
 
@@ -37,7 +37,7 @@ Friend Class Harness
         For Each box As Form In New List(Of Form)(Application.OpenForms.Cast(Of Form))
             If box.GetType().Name.Contains("MessageBox") AndAlso box.DialogResult = DialogResult.None Then
                 Captions.Add(box.Text)
-                If OnBox IsNot Nothing Then OnBox(box.Text)
+                Texts.Add(CStr(box.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(box)))
                 box.DialogResult = If(Answers.Count > 0, Answers.Dequeue(), DialogResult.OK)
             End If
         Next
