@@ -14,6 +14,7 @@ Friend Class Harness
     Public ReadOnly Texts As New List(Of String)
     Public ReadOnly Answers As New Queue(Of DialogResult)
     Public ReadOnly Root As String = Path.Combine(Path.GetTempPath(), "rt-" & Guid.NewGuid().ToString("N"))
+    Public RootNode As TreeNode
     Private WithEvents Ticker As New Timer With {.Interval = 50}
 
     Public Sub New()
@@ -57,7 +58,7 @@ Friend Class Harness
     ''' Chooses a folder below Root as the tree does: Root's node is expanded (Read_Directory) and
     ''' the folder's node selected.
     ''' </summary>
-    Public Function Choose(name As String) As TreeNode
+    Public Sub Choose(name As String)
         If RootNode Is Nothing Then
             RootNode = Form.TVOrdner.Nodes.Add(Path.GetFileName(Root))
             RootNode.Tag = Root
@@ -68,9 +69,7 @@ Friend Class Harness
         RootNode.Expand()
         Dim node = RootNode.Nodes.Cast(Of TreeNode).Single(Function(n) n.Text = name)
         Form.TVOrdner.SelectedNode = node
-        Return node
-    End Function
-    Public RootNode As TreeNode
+    End Sub
 
     Public Sub SelectFiles(ParamArray names() As String)
         For Each n In names

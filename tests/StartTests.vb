@@ -4,7 +4,7 @@ Public Class StartTests
     Public Sub Start_LoadsResourcesTitleAndDriveTree()
         Using h As New Harness()
             Dim f = h.Form
-            Assert.NotNull(f.Icon)
+            Assert.Equal(Drawing.Color.White.ToArgb(), f.Icon.ToBitmap().GetPixel(8, 8).ToArgb())
             Assert.Equal(5, f.TvIML.Images.Count)
             Assert.Equal("Set.bmp", f.TvIML.Images.Keys(4))
             Dim v = GetType(RenameTool).Assembly.GetName().Version
