@@ -13,6 +13,8 @@ Friend Class Harness
     ''' <summary>The messages of the boxes, read from Mono's MessageBoxForm.</summary>
     Public ReadOnly Texts As New List(Of String)
     Public ReadOnly Answers As New Queue(Of DialogResult)
+    ''' <summary>The program's folder (its AppPath): where it keeps settings and update files.</summary>
+    Public Shared ReadOnly ProgramDir As String = Path.GetDirectoryName(GetType(RenameTool).Assembly.Location)
     Public ReadOnly Root As String = Path.Combine(Path.GetTempPath(), "rt-" & Guid.NewGuid().ToString("N"))
     Public RootNode As TreeNode
     Private WithEvents Ticker As New Timer With {.Interval = 50}

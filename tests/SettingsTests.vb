@@ -1,6 +1,6 @@
 Public Class SettingsTests
 
-    Private Shared ReadOnly SettingsFile As String = Path.Combine(Path.GetDirectoryName(GetType(RenameTool).Assembly.Location), "RTSettings.xml")
+    Private Shared ReadOnly SettingsFile As String = Path.Combine(Harness.ProgramDir, "RTSettings.xml")
 
     <Fact>
     Public Sub Settings_SaveLoadResetAndRemove()

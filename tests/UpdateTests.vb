@@ -8,7 +8,6 @@ Imports System.Net.Sockets
 Public Class UpdateTests
     Implements IDisposable
 
-    Private ReadOnly ProgramDir As String = Path.GetDirectoryName(GetType(RenameTool).Assembly.Location)
     Private ReadOnly ServerDir As String = Path.Combine(Path.GetTempPath(), "rt-server-" & Guid.NewGuid().ToString("N"))
     Private Server As Process
 
@@ -44,7 +43,7 @@ Public Class UpdateTests
     End Sub
 
     Private Function Leftovers() As String()
-        Return {"version.txt", "update.bat", "Update.done"}.Where(Function(n) File.Exists(Path.Combine(ProgramDir, n))).ToArray()
+        Return {"version.txt", "update.bat", "Update.done"}.Where(Function(n) File.Exists(Path.Combine(Harness.ProgramDir, n))).ToArray()
     End Function
 
     <Fact>
@@ -80,14 +79,14 @@ Public Class UpdateTests
         Dim payload(230999) As Byte   ' UpdateFileSizeEXE: the least size the download must have
         payload(0) = 77
         File.WriteAllBytes(Path.Combine(ServerDir, "RenameTool.exe"), payload)
-        Dim program = Process.Start(New ProcessStartInfo("mono", Path.Combine(ProgramDir, "RenameTool.exe")) With {.UseShellExecute = False})
+        Dim program = Process.Start(New ProcessStartInfo("mono", Path.Combine(Harness.ProgramDir, "RenameTool.exe")) With {.UseShellExecute = False})
         Try
             XDo("search --sync --onlyvisible --name ^Rename-Tool.BETA windowfocus --sync key alt+p")
             XDo("search --sync --onlyvisible --name ^RenameTool$ windowfocus --sync key Return")
             ' Running update.bat is Windows' part: here Shell cannot start it and says so.
             XDo("search --sync --onlyvisible --name ^FehlerNr.1030$")
-            Assert.Equal(payload, File.ReadAllBytes(Path.Combine(ProgramDir, "RenameTool-update.exe")))
-            Dim bat = File.ReadAllText(Path.Combine(ProgramDir, "update.bat"))
+            Assert.Equal(payload, File.ReadAllBytes(Path.Combine(Harness.ProgramDir, "RenameTool-update.exe")))
+            Dim bat = File.ReadAllText(Path.Combine(Harness.ProgramDir, "update.bat"))
             Assert.Contains("""RenameTool.exe Update.done", bat)
             Assert.Contains("""RenameTool-update.exe RenameTool.exe", bat)
             Assert.Contains("start ", bat)
@@ -95,7 +94,7 @@ Public Class UpdateTests
             program.Kill()
             program.WaitForExit()
             For Each n In {"RenameTool-update.exe", "update.bat", "version.txt"}
-                File.Delete(Path.Combine(ProgramDir, n))
+                File.Delete(Path.Combine(Harness.ProgramDir, n))
             Next
         End Try
     End Sub
@@ -118,7 +117,7 @@ Public Class UpdateTests
 
     <Fact>
     Public Sub Update_DoneMarkerIsReportedAndRemoved()
-        File.WriteAllText(Path.Combine(ProgramDir, "Update.done"), "")
+        File.WriteAllText(Path.Combine(Harness.ProgramDir, "Update.done"), "")
         Using h As New Harness()
             Assert.Contains("erfolgreich beendet", h.Texts.Single())
             Assert.Empty(Leftovers())
