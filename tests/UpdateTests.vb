@@ -99,10 +99,20 @@ Public Class UpdateTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' Runs xdotool; a search fails with BadWindow when a window closes while it walks the tree
+    ''' (nothing has been sent then), so a failed run is tried again.
+    ''' </summary>
     Private Shared Sub XDo(arguments As String)
-        Dim p = Process.Start(New ProcessStartInfo("timeout", "30 xdotool " & arguments) With {.UseShellExecute = False})
-        p.WaitForExit()
-        Assert.Equal(0, p.ExitCode)
+        Dim fehler As String = Nothing
+        For Versuch = 1 To 5
+            Dim p = Process.Start(New ProcessStartInfo("timeout", "30 xdotool " & arguments) With {.UseShellExecute = False, .RedirectStandardError = True})
+            fehler = p.StandardError.ReadToEnd()
+            p.WaitForExit()
+            If p.ExitCode = 0 Then Exit Sub
+            If p.ExitCode = 124 Then Exit For   ' timed out: the window never came
+        Next
+        Assert.True(False, arguments & ": " & fehler)
     End Sub
 
     <Fact>
