@@ -246,8 +246,9 @@ Partial Public Class RenameTool
         CBmoveTo.Checked = True
     End Sub
     Private Sub TBmoveToDir_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TBmoveToDir.Leave
-        ' Doubled backslashes are reduced once, so "C:\\a" becomes "C:\a".
-        If TBmoveToDir.Text.Contains("\\") Then TBmoveToDir.Text = TBmoveToDir.Text.Replace("\\", "\")
+        ' Doubled backslashes are reduced once, so "C:\\a" becomes "C:\a". The leading "\\" of a
+        ' network path stays.
+        If TBmoveToDir.Text.Contains("\\") Then TBmoveToDir.Text = If(TBmoveToDir.Text.StartsWith("\\"), "\", "") & TBmoveToDir.Text.Replace("\\", "\")
     End Sub
     Private Sub TBoutput_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TBoutput.TextChanged
         RB1.Checked = True
@@ -308,8 +309,9 @@ Partial Public Class RenameTool
         "Verzeichnis löschen") = MsgBoxResult.Yes Then
 
             ' When a node collapses, a selected descendant hands the selection to the collapsed
-            ' node. Expand below then reloads the parent's children through BeforeExpand.
-            TVOrdner.SelectedNode.Parent.Collapse()
+            ' node. Expand below then reloads the parent's children through BeforeExpand. A drive
+            ' node has no parent.
+            If TVOrdner.SelectedNode.Parent IsNot Nothing Then TVOrdner.SelectedNode.Parent.Collapse()
 
             Try
                 Directory.Delete(QuellDir, True)
@@ -445,7 +447,7 @@ Partial Public Class RenameTool
                 End If
             Next
         Catch ex As Exception
-            MsgBox(ex.Message & vbNewLine & knoten, MsgBoxStyle.Information, "FehlerNr.1033")
+            MsgBox(ex.Message & vbNewLine & StartUpPath, MsgBoxStyle.Information, "FehlerNr.1033")
         End Try
     End Sub
     Sub AppStart() ' StartUp
@@ -548,7 +550,7 @@ Partial Public Class RenameTool
                     Directory.Delete(QuellDir, True)
                 Catch ex As Exception
                     MsgBox(ex.Message, MsgBoxStyle.Critical, "FehlerNr.1034")
-                    TVOrdner.SelectedNode.Parent.Collapse()
+                    If TVOrdner.SelectedNode.Parent IsNot Nothing Then TVOrdner.SelectedNode.Parent.Collapse()
                     TVOrdner.SelectedNode.Expand()
                 End Try
             End Try

@@ -149,8 +149,9 @@ Partial Public Class RenameTool
                     If CBmoveTo.Checked Then
                         MoveToDir(RenameOrdner, Filename, TBmoveToDir.Text, NewFileName)
                         ' MoveToDir reports its own errors in a message box and does not throw, so
-                        ' success is checked by looking for the target file.
-                        If Not File.Exists(TBmoveToDir.Text & NewFileName) Then
+                        ' success is checked by looking for the target file and for the source file
+                        ' being gone (a refused move leaves both).
+                        If Not File.Exists(TBmoveToDir.Text & NewFileName) Or File.Exists(RenameOrdner & Filename) Then
                             MsgBox("Verschieben der Datei fehlgeschlagen!" & vbNewLine & vbNewLine & "Quellname: " & vbNewLine & Filename & vbNewLine & vbNewLine & "Zielname: " & vbNewLine & NewFileName, MsgBoxStyle.Critical, "FehlerNr.1010")
                             Exit Sub
                         End If

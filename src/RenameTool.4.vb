@@ -9,11 +9,12 @@ Partial Public Class RenameTool
 #Region "XML"
     'Read XML
     Private Sub XMLReader()
+        Dim xmlReader As System.Xml.XmlTextReader = Nothing
         Try
             ' The reader always opens "\RTSettings.xml" under AppPath, while XMLWriter uses
             ' AppPath & SettingFileName, so saved settings load back only when SettingFileName
             ' holds that same name.
-            Dim xmlReader = New System.Xml.XmlTextReader(AppPath & "\RTSettings.xml")
+            xmlReader = New System.Xml.XmlTextReader(AppPath & "\RTSettings.xml")
             ' With no resolver, external DTDs or entities named in the file are not fetched.
             xmlReader.XmlResolver = Nothing
             While xmlReader.Read
@@ -265,6 +266,8 @@ Partial Public Class RenameTool
             xmlReader.Close()
             xmlReader = Nothing
         Catch
+            ' A file that does not parse is closed too.
+            If xmlReader IsNot Nothing Then xmlReader.Close()
             HM_User_Settings = False
             ResetEingabe()
 
@@ -351,20 +354,21 @@ Partial Public Class RenameTool
                         ' Replacements run in sequence, so later pieces also act on earlier
                         ' output. For example, "a:b" to "b:c" turns "ab" into "bb" and then into
                         ' "cc".
-                        Filename = Filename.Replace(InputArray(Count).ToString, OutPutArray(Count).ToString)
+                        If InputArray(Count) <> "" Then Filename = Filename.Replace(InputArray(Count).ToString, OutPutArray(Count).ToString)
                     Next
                     Func_RB01_result = Filename
                 End If
             Else
-                ' An output without a colon replaces every input piece with the same text.
+                ' An output without a colon replaces every input piece with the same text. Empty
+                ' pieces, such as the one after a trailing colon, replace nothing.
                 For Count = 0 To InputArray.Length - 1
-                    Filename = Filename.Replace(InputArray(Count).ToString, TBoutput.Text.ToString)
+                    If InputArray(Count) <> "" Then Filename = Filename.Replace(InputArray(Count).ToString, TBoutput.Text.ToString)
                 Next
                 Func_RB01_result = Filename
             End If
         Else
-            ' String.Replace throws ArgumentException for an empty search text. This applies to an
-            ' empty input box, or to an empty piece such as the one after a trailing colon.
+            ' String.Replace throws ArgumentException for an empty search text, so EditFileName stops
+            ' at an empty input box before this.
             Func_RB01_result = Filename.Replace(TBInput.Text.ToString, TBoutput.Text.ToString)
         End If
         Func_RB01 = Func_RB01_result
@@ -380,6 +384,7 @@ Partial Public Class RenameTool
             If Filename.Length <= NumUDstart.Value Then
                 MsgBox("Dateiname ist zu kurz", MsgBoxStyle.Critical, "FehlerNr.1015")
                 HM_Error = True
+                Return Nothing
             End If
             If CBfileExt.Checked = True Then
                 ' Only in delete-to-end mode can the extension be appended again.
@@ -393,6 +398,7 @@ Partial Public Class RenameTool
             If Filename.Length <= NumUDstart.Value + NumUDlang.Value Then
                 MsgBox("Dateiname ist zu kurz", MsgBoxStyle.Critical, "FehlerNr.1016")
                 HM_Error = True
+                Return Nothing
             End If
             Func_RB03_result = Filename.Remove(Convert.ToInt32(NumUDstart.Value), Convert.ToInt32(NumUDlang.Value))
         End If
@@ -406,6 +412,7 @@ Partial Public Class RenameTool
         If NumUDnrpos.Value > Filename.Length Then
             MsgBox("Dateiname ist zu kurz", MsgBoxStyle.Critical, "FehlerNr.1017")
             HM_Error = True
+            Return Nothing
         End If
         Dim Nummer As String = Nothing
         If CBfNull.Checked = True Then
@@ -537,13 +544,15 @@ Partial Public Class RenameTool
                     If SatzArray(Count).Length > 4 Then
 
                         If IsNumeric(SatzArray(Count)(0)) And IsNumeric(SatzArray(Count)(1)) And Not IsNumeric(SatzArray(Count)(2)) And IsNumeric(SatzArray(Count)(3)) And IsNumeric(SatzArray(Count)(4)) Then
-                            If SatzArray(Count).Length = 5 Then
+                            If Count = SatzArray.Length - 1 Then
                             Else
                                 ' Text after the five code characters is moved to the front of the
-                                ' next piece, so the code piece holds exactly the code.
-                                SatzArray(Count + 1) = SatzArray(Count).Remove(0, 5) & SatzArray(Count + 1)
+                                ' next piece, ahead of the separator letter that Split removed
+                                ' there, so the code piece holds exactly the code. In the last
+                                ' piece the text stays behind the code.
+                                SatzArray(Count + 1) = SatzArray(Count).Remove(0, 5) & TBautoformatS.Text.ToLower & SatzArray(Count + 1)
                             End If
-                            SatzArray(Count) = TBautoformatS.Text & SatzArray(Count)(0) & SatzArray(Count)(1) & TBautoformatE.Text & SatzArray(Count)(3) & SatzArray(Count)(4)
+                            SatzArray(Count) = TBautoformatS.Text & SatzArray(Count)(0) & SatzArray(Count)(1) & TBautoformatE.Text & SatzArray(Count)(3) & SatzArray(Count)(4) & If(Count = SatzArray.Length - 1, SatzArray(Count).Remove(0, 5), "")
                             CountNr = Count
                             Exit For
                         End If
@@ -551,9 +560,10 @@ Partial Public Class RenameTool
                 Next
                 If SatzArray.Length > 2 Then
                     ' This puts back the separator letter that Split removed from every piece
-                    ' except the first. The code piece already has TBautoformatS in front.
+                    ' except the first. The code piece already has TBautoformatS in front, and the
+                    ' piece after it got its letter with the moved text.
                     For Count = 1 To SatzArray.Length - 1
-                        If Not Count = CountNr Then
+                        If Not Count = CountNr And Not Count = CountNr + 1 Then
                             SatzArray(Count) = TBautoformatS.Text.ToLower & SatzArray(Count).ToString
                         End If
                     Next

@@ -57,6 +57,7 @@ Partial Public Class RenameTool
         If TBzeichenfolge.Text = Nothing Then
             MsgBox("Fehlende Eingabe!", vbOKOnly Or MsgBoxStyle.Critical, "FehlerNr.1023")
             HM_Error = True
+            Return Nothing
         End If
         Dim strOut As String = Filename.Replace(TBzeichenfolge.Text, "!")
         Dim arr() As String = strOut.Split("!"c)
@@ -190,6 +191,8 @@ Partial Public Class RenameTool
                     If File.Exists(NameMainApp & FileZ) = True Or File.Exists(NameMainApp & "Update.bat") = True Then
                         MsgBox("Achtung! Das letzte Update wurde leider nicht erfolgreich abgeschlossen!" & vbCrLf _
                                & "Bitte beenden Sie das " & NameMainApplication & " und starten die Update.bat im Ordner:" & vbCrLf & NameMainApp, vbOKOnly Or MsgBoxStyle.Critical, "FehlerNr.1028")
+                        ' The update files stay for the Update.bat that the message names.
+                        GoTo loopend
                     End If
                 End If
 
@@ -201,8 +204,8 @@ Partial Public Class RenameTool
                     Select Case HM_Online_Version.Length
                         Case > 4
                             If Val(HM_Online_Version(1)) > Val(HM_Version(1)) Or
-                               Val(HM_Online_Version(2)) > Val(HM_Version(2)) Or
-                               Val(HM_Online_Version(3)) > Val(HM_Version(3)) Then
+                               Val(HM_Online_Version(1)) = Val(HM_Version(1)) And (Val(HM_Online_Version(2)) > Val(HM_Version(2)) Or
+                               Val(HM_Online_Version(2)) = Val(HM_Version(2)) And Val(HM_Online_Version(3)) > Val(HM_Version(3))) Then
                                 HM_Update = True
                                 UpdateMessage = "Es steht eine neue Version zum Download bereit!" & vbCrLf &
                                                 " " & vbCrLf & "Aktuelle Version: " & "V." & HM_Online_Version(1) & "." & HM_Online_Version(2) & " Build: " & HM_Online_Version(3) & vbCrLf &
@@ -212,8 +215,8 @@ Partial Public Class RenameTool
                             End If
                         Case > 3
                             If Val(HM_Online_Version(1)) > Val(HM_Version(1)) Or
-                               Val(HM_Online_Version(2)) > Val(HM_Version(2)) Or
-                               Val(HM_Online_Version(3)) > Val(HM_Version(3)) Then
+                               Val(HM_Online_Version(1)) = Val(HM_Version(1)) And (Val(HM_Online_Version(2)) > Val(HM_Version(2)) Or
+                               Val(HM_Online_Version(2)) = Val(HM_Version(2)) And Val(HM_Online_Version(3)) > Val(HM_Version(3))) Then
                                 HM_Update = True
                                 UpdateMessage = "Es steht eine neue Version zum Download bereit!" & vbCrLf &
                                                 " " & vbCrLf & "Aktuelle Version: " & "V." & HM_Online_Version(1) & "." & HM_Online_Version(2) & " Build: " & HM_Online_Version(3) & vbCrLf &
@@ -222,7 +225,7 @@ Partial Public Class RenameTool
                             End If
                         Case Else
                             If Val(HM_Online_Version(1)) > Val(HM_Version(1)) Or
-                               Val(HM_Online_Version(2)) > Val(HM_Version(2)) Then
+                               Val(HM_Online_Version(1)) = Val(HM_Version(1)) And Val(HM_Online_Version(2)) > Val(HM_Version(2)) Then
                                 HM_Update = True
                                 UpdateMessage = "Es steht eine neue Version zum Download bereit!" & vbCrLf &
                                                 " " & vbCrLf & "Aktuelle Version: " & "V." & HM_Online_Version(1) & "." & HM_Online_Version(2) & vbCrLf &

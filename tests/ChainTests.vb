@@ -64,6 +64,19 @@ Public Class ChainTests
             Assert.Equal({"Serie.mkv", "Serie.srt"}, Harness.Names(target))
             Assert.False(Directory.Exists(src))
             Assert.Empty(h.Captions)
+            ' A name the target already holds is not moved, so the source folder stays.
+            Dim src2 = h.NewFolder("Neu", "a.mkv")
+            File.WriteAllText(Path.Combine(target, "Neu.mkv"), "")
+            h.Choose("Neu")
+            h.Form.CBmoveTo.Checked = True
+            h.Form.CB_del_inpFolder.Checked = True
+            h.Form.BTNumbenennen.PerformClick()
+            Assert.Equal({"FehlerNr.1002", "FehlerNr.1010"}, h.Captions)
+            Assert.Equal({"a.mkv"}, Harness.Names(src2))
+            ' Leaving the box reduces doubled backslashes, but keeps a network path's leading pair.
+            h.Form.TBmoveToDir.Text = "\\server\share\"
+            Harness.Raise(h.Form.TBmoveToDir, "OnLeave")
+            Assert.Equal("\\server\share\", h.Form.TBmoveToDir.Text)
         End Using
     End Sub
 

@@ -27,6 +27,12 @@ Public Class RenameTests
             h.Form.TBoutput.Text = ".HD:.FullHD"
             h.Form.BTNumbenennen.PerformClick()
             Assert.Equal({"a.HD.mkv", "b.FullHD.mkv"}, Harness.Names(dir))
+            ' An empty piece, as after a trailing colon, replaces nothing.
+            h.SelectFiles("a.HD.mkv", "b.FullHD.mkv")
+            h.Form.TBInput.Text = ".HD:"
+            h.Form.TBoutput.Text = ".SD"
+            h.Form.BTNumbenennen.PerformClick()
+            Assert.Equal({"a.SD.mkv", "b.FullHD.mkv"}, Harness.Names(dir))
         End Using
     End Sub
 
@@ -56,6 +62,16 @@ Public Class RenameTests
             h.Form.NumUDstart.Value = 2
             h.Form.BTNumbenennen.PerformClick()
             Assert.Equal({"ad.txt", "ux.txt"}, Harness.Names(dir))
+            ' A name too short for the start, or for start and length, is reported and kept.
+            h.SelectFiles("ad.txt", "ux.txt")
+            h.Form.NumUDstart.Value = 7
+            h.Form.BTNumbenennen.PerformClick()
+            h.Form.CBdelall.Checked = False
+            h.Form.NumUDstart.Value = 2
+            h.Form.NumUDlang.Value = 5
+            h.Form.BTNumbenennen.PerformClick()
+            Assert.Equal({"FehlerNr.1015", "FehlerNr.1016"}, h.Captions)
+            Assert.Equal({"ad.txt", "ux.txt"}, Harness.Names(dir))
         End Using
     End Sub
 
@@ -68,17 +84,25 @@ Public Class RenameTests
             h.Form.RB4.Checked = True
             h.Form.BTNumbenennen.PerformClick()
             Assert.Equal("abcdefghijk".Select(Function(c, i) (i + 1).ToString("00") & c & ".txt").ToArray(), Harness.Names(dir))
+            ' A position past the end of a name is reported and nothing is numbered.
+            h.SelectFiles("01a.txt", "02b.txt")
+            h.Form.NumUDnrpos.Value = 8
+            h.Form.BTNumbenennen.PerformClick()
+            Assert.Equal({"FehlerNr.1017"}, h.Captions)
+            Assert.Equal("01a.txt", Harness.Names(dir)(0))
         End Using
     End Sub
 
     <Fact>
     Public Sub RB5_FormatsSeriesNames()
         Using h As New Harness()
-            Dim dir = Prepare(h, "d", {"show name s01e02 title.mkv", "Name.S01E03.mkv"}, "show name s01e02 title.mkv", "Name.S01E03.mkv")
+            Dim files = {"show name s01e02 title.mkv", "Name.S01E03.mkv", "Dark.S01E04.German.mkv", "Ende.S01E05.Schluss.mkv"}
+            Dim dir = Prepare(h, "d", files, files)
             h.Form.CB_ProperCase.Checked = True
             h.Form.RB5.Checked = True
             h.Form.BTNumbenennen.PerformClick()
-            Assert.Equal({"Name. - S01E03.mkv", "Show Name - S01E02 - Title.mkv"}, Harness.Names(dir))
+            ' Text after a dotted code goes behind it, with its letters where they stood.
+            Assert.Equal({"Dark. - S01E04.german.mkv", "Ende. - S01E05 -.Schluss.mkv", "Name. - S01E03.mkv", "Show Name - S01E02 - Title.mkv"}, Harness.Names(dir))
         End Using
     End Sub
 
@@ -117,6 +141,11 @@ Public Class RenameTests
             Dim dir = Prepare(h, "d", {"Film.German.DL.mkv", "Doku.German.srt"}, "Film.German.DL.mkv", "Doku.German.srt")
             h.Form.RB9.Checked = True
             h.Form.BTNumbenennen.PerformClick()
+            Assert.Equal({"Doku.srt", "Film.mkv"}, Harness.Names(dir))
+            h.SelectFiles("Doku.srt")
+            h.Form.TBzeichenfolge.Text = ""
+            h.Form.BTNumbenennen.PerformClick()
+            Assert.Equal({"FehlerNr.1023"}, h.Captions)
             Assert.Equal({"Doku.srt", "Film.mkv"}, Harness.Names(dir))
         End Using
     End Sub

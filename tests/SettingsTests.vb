@@ -70,6 +70,11 @@ Public Class SettingsTests
             Assert.False(Directory.Exists(a))
             Assert.Equal({"b", "c"}, h.RootNode.Nodes.Cast(Of TreeNode).Select(Function(n) n.Text).OrderBy(Function(n) n).ToArray())
             Assert.Equal({"Verzeichnis löschen"}, h.Captions)
+            ' A top node, such as a drive, has no parent to collapse.
+            h.Form.TVOrdner.SelectedNode = h.RootNode
+            h.Answers.Enqueue(DialogResult.Yes)
+            h.Form.DeleteToolStripMenuItem.PerformClick()
+            Assert.False(Directory.Exists(h.Root))
         End Using
     End Sub
 End Class

@@ -54,6 +54,10 @@ Public Class UpdateTests
             h.Form.BTNupdate.PerformClick()
             Assert.Equal({"Kein Update verfügbar"}, h.Captions)
             Assert.Empty(Leftovers())
+            ' An older version is no update, even with a higher minor number or build.
+            File.WriteAllText(Path.Combine(ServerDir, "version.txt"), "V." & (v.Major - 1) & "." & (v.Minor + 1) & "." & (v.Build + 1) & ".Alt")
+            h.Form.BTNupdate.PerformClick()
+            Assert.Equal({"Kein Update verfügbar", "Kein Update verfügbar"}, h.Captions)
         End Using
     End Sub
 
