@@ -1,3 +1,4 @@
+Option Strict Off
 Imports System.IO                               ' Microsoft Namespace System.IO für die Klasse DirectoryInfo einbinden
 Imports System.Xml                              ' Microsoft Namespace für XML-Datenverarbeitung einbinden
 Imports System.Timers                           ' Microsoft Namespace für Timer

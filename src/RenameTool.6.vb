@@ -1,6 +1,0 @@
-Option Strict Off
-
-Partial Public Class RenameTool
-    Inherits System.Windows.Forms.Form
-
-End Class
