@@ -178,7 +178,7 @@ Partial Public Class RenameTool
     ''' <summary>
     ''' Runs on every change of RB8, checked or unchecked, and ticks all six umlaut boxes each time.
     ''' </summary>
-    Private Sub RB7_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RB8.CheckedChanged
+    Private Sub RB8_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RB8.CheckedChanged
         CBkae.Checked = True
         CBkoe.Checked = True
         CBkue.Checked = True
@@ -253,7 +253,7 @@ Partial Public Class RenameTool
     Private Sub TBoutput_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TBoutput.TextChanged
         RB1.Checked = True
     End Sub
-    Private Sub TB_Step_Nr_DoubleClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TB_Auto_Step.DoubleClick
+    Private Sub TB_Auto_Step_DoubleClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TB_Auto_Step.DoubleClick
         If TB_Auto_Step.Text = Nothing Then
             TB_Auto_Step.Text = HM_AutoStep_Vorgabe
             If TBInput.Text = Nothing Then TBInput.Text = HM_TBInput_Vorgabe.ToString
@@ -261,7 +261,7 @@ Partial Public Class RenameTool
             TB_Auto_Step.Text = Nothing
         End If
     End Sub
-    Private Sub TB_Step_Nr_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TB_Auto_Step.TextChanged
+    Private Sub TB_Auto_Step_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TB_Auto_Step.TextChanged
         If TB_Auto_Step.Text <> "" Or TB_Auto_Step.Text <> Nothing Then
             CB_Auto_Step.Checked = True
             CBsetall.Checked = True
@@ -269,7 +269,7 @@ Partial Public Class RenameTool
             CB_Auto_Step.Checked = False
         End If
     End Sub
-    Private Sub TB_Step_Nr_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TB_Auto_Step.KeyPress
+    Private Sub TB_Auto_Step_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TB_Auto_Step.KeyPress
         ' Allowed keys are digits, ";" (59), "s" (115) and Backspace. Pasted text is not filtered
         ' here. Auto_Step drops invalid entries.
         Select Case Asc(e.KeyChar)
@@ -481,7 +481,7 @@ Partial Public Class RenameTool
             'letztes ";" löschen
             If ges IsNot Nothing Then ges = ges.Remove(ges.Length - 1, 1)
 
-            ' Setting the text fires TB_Step_Nr_TextChanged, which checks CB_Auto_Step and
+            ' Setting the text fires TB_Auto_Step_TextChanged, which checks CB_Auto_Step and
             ' CBsetall again. Empty text unchecks CB_Auto_Step instead.
             TB_Auto_Step.Text = ges
             ArrStepNr = TB_Auto_Step.Text.Split(";")
