@@ -396,10 +396,10 @@ Partial Public Class RenameTool
     End Sub
     Sub KnotenExpand()
         'Verzeichnisnamen Splitten
-        Dim temp As String() = StartUpPath.Split("\")
+        Dim PfadTeile As String() = StartUpPath.Split("\")
         SplittPath = 0
         Try
-            If temp(0).Length < 1 Then
+            If PfadTeile(0).Length < 1 Then
                 Me.Cursor = Cursors.Default
                 Exit Sub
             End If
@@ -407,13 +407,13 @@ Partial Public Class RenameTool
             For Each LWKnoten As Object In TVOrdner.Nodes
                 ' DoEvents keeps the window responsive while each expansion reads directories.
                 Application.DoEvents()
-                ' temp(0) is the drive part, such as "C:", matched against node text like "C:\
+                ' PfadTeile(0) is the drive part, such as "C:", matched against node text like "C:\
                 ' [label]".
-                If LWKnoten.text.ToString.Contains(temp(0) & "\") Then
+                If LWKnoten.text.ToString.Contains(PfadTeile(0) & "\") Then
                     SplittPath += 1
                     LWKnoten.expand()
-                    If temp.Length > 2 Then
-                        If temp(1) = Nothing Then
+                    If PfadTeile.Length > 2 Then
+                        If PfadTeile(1) = Nothing Then
                             TVOrdner.SelectedNode = TVOrdner.Nodes.Item(LWKnoten.index)
                         Else
                             SKnoten(TVOrdner.Nodes.Item(LWKnoten.index).nodes)

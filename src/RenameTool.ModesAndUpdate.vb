@@ -166,16 +166,16 @@ Partial Public Class RenameTool
 
     Public Function Func_PRGUpdate(UpdateWebURL As String, UpdateManual As Boolean, UpdateDone As Boolean, Filesize As Integer)
         Dim NameMainApp As String = My.Application.Info.DirectoryPath & "\"
-        Dim PrgVersion As String = Application.ExecutablePath.Remove(0, NameMainApp.Length)
+        Dim PrgDateiname As String = Application.ExecutablePath.Remove(0, NameMainApp.Length)
         Dim NameMainApplication As String = My.Application.Info.AssemblyName
 
-        Dim s() As String = PrgVersion.Split(".")
+        Dim PrgNameTeile() As String = PrgDateiname.Split(".")
         Dim UpdateMessage As String = Nothing
         Dim HM_Update As Boolean
         Dim FileEXE As String = My.Application.Info.AssemblyName & ".exe"
         Dim HM_Version() As String = {"V", My.Application.Info.Version.Major.ToString, My.Application.Info.Version.Minor.ToString, My.Application.Info.Version.Build.ToString}
-        Dim FileZ As String = PrgVersion.Remove(PrgVersion.Length - s(s.Length - 1).Length - 1, s(s.Length - 1).Length + 1) & "-update." & s(s.Length - 1).ToLower
-        Dim FileH As String = PrgVersion.Remove(PrgVersion.Length - s(s.Length - 1).Length - 1, s(s.Length - 1).Length + 1) & "." & s(s.Length - 1).ToLower
+        Dim FileZ As String = PrgDateiname.Remove(PrgDateiname.Length - PrgNameTeile(PrgNameTeile.Length - 1).Length - 1, PrgNameTeile(PrgNameTeile.Length - 1).Length + 1) & "-update." & PrgNameTeile(PrgNameTeile.Length - 1).ToLower
+        Dim FileH As String = PrgDateiname.Remove(PrgDateiname.Length - PrgNameTeile(PrgNameTeile.Length - 1).Length - 1, PrgNameTeile(PrgNameTeile.Length - 1).Length + 1) & "." & PrgNameTeile(PrgNameTeile.Length - 1).ToLower
         Dim Updatesuccess As Object = False
 
         Try
@@ -192,7 +192,7 @@ Partial Public Class RenameTool
                         MsgBox("Achtung! Das letzte Update wurde leider nicht erfolgreich abgeschlossen!" & vbCrLf _
                                & "Bitte beenden Sie das " & NameMainApplication & " und starten die Update.bat im Ordner:" & vbCrLf & NameMainApp, vbOKOnly Or MsgBoxStyle.Critical, "FehlerNr.1028")
                         ' The update files stay for the Update.bat that the message names.
-                        GoTo loopend
+                        GoTo KeepUpdateFiles
                     End If
                 End If
 
@@ -239,20 +239,20 @@ Partial Public Class RenameTool
                             If Func_DateiDownload(NameMainApp, FileZ, UpdateWebURL, FileEXE, UpdateManual, Filesize) Then
                                 If File.Exists(NameMainApp & "Update.bat") Then File.Delete(NameMainApp & "Update.bat")
 
-                                Dim c1 As String = NameMainApp.Remove(3, NameMainApp.Length - 3)
-                                Dim c2 As String = NameMainApp.Remove(0, 3)
-                                Dim writer As New StreamWriter(c1 & c2 & "update.bat", False)
+                                Dim Laufwerk As String = NameMainApp.Remove(3, NameMainApp.Length - 3)
+                                Dim OrdnerPfad As String = NameMainApp.Remove(0, 3)
+                                Dim writer As New StreamWriter(Laufwerk & OrdnerPfad & "update.bat", False)
                                 writer.WriteLine("@echo off")
                                 writer.WriteLine("echo starte Update bitte warten...")
                                 writer.WriteLine("ping localhost -n 5 >nul")
-                                writer.WriteLine("ren " & c1 & Chr(34) & c2 & Chr(34) & FileH & " Update.done")
-                                writer.WriteLine("ren " & c1 & Chr(34) & c2 & Chr(34) & FileZ & " " & FileH)
-                                writer.WriteLine("start " & c1 & Chr(34) & c2 & Chr(34) & FileH)
-                                writer.WriteLine("del " & c1 & Chr(34) & c2 & Chr(34) & "update.bat")
+                                writer.WriteLine("ren " & Laufwerk & Chr(34) & OrdnerPfad & Chr(34) & FileH & " Update.done")
+                                writer.WriteLine("ren " & Laufwerk & Chr(34) & OrdnerPfad & Chr(34) & FileZ & " " & FileH)
+                                writer.WriteLine("start " & Laufwerk & Chr(34) & OrdnerPfad & Chr(34) & FileH)
+                                writer.WriteLine("del " & Laufwerk & Chr(34) & OrdnerPfad & Chr(34) & "update.bat")
                                 writer.Close()
-                                Shell(c1 & c2 & "update.bat", vbMinimizedFocus)
+                                Shell(Laufwerk & OrdnerPfad & "update.bat", vbMinimizedFocus)
                                 Application.Exit()
-                                GoTo loopend
+                                GoTo KeepUpdateFiles
                             Else
                                 If File.Exists(NameMainApp & FileZ) Then File.Delete(NameMainApp & FileZ)
                                 If File.Exists(NameMainApp & "version.txt") Then File.Delete(NameMainApp & "version.txt")
@@ -282,7 +282,7 @@ Partial Public Class RenameTool
         If File.Exists(NameMainApp & FileZ) Then File.Delete(NameMainApp & FileZ)
         If File.Exists(NameMainApp & "Update.bat") Then File.Delete(NameMainApp & "Update.bat")
 
-loopend:
+KeepUpdateFiles:
         Return Updatesuccess
     End Function
 #End Region

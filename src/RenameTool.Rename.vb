@@ -5,7 +5,7 @@ Partial Public Class RenameTool
 
     Public Sub EditFileName()
         Dim QuellOrdner_temp As String
-        Dim HMFolderName As String
+        Dim HMFileName As String
         Dim VorschauBoxOutput As String
         Dim ZielNameVergleich As String
 
@@ -55,15 +55,15 @@ Partial Public Class RenameTool
                 End If
             End If
 
-            HMFolderName = Nothing
+            HMFileName = Nothing
 
             For VBCounter As Integer = 0 To VorschauArrTemp.Count - 1
                 HM_Ren_Error = False
-                HMFolderName = VorschauArrTemp(VBCounter).ToString
-                If Not (HMFolderName = "[..]") Then
+                HMFileName = VorschauArrTemp(VBCounter).ToString
+                If Not (HMFileName = "[..]") Then
                     ' The last part is the extension, or the whole name if there is no dot. For
                     ' example, "a.b.txt" gives "txt" and "README" gives "README".
-                    Dim ExtenSplit As String() = HMFolderName.Split("."c)
+                    Dim ExtenSplit As String() = HMFileName.Split("."c)
                     If RB0.Checked Then
                         If TBDateiname.Text = Nothing Then
                             MsgBox("Fehlende Eingabe!", MsgBoxStyle.Critical, "FehlerNr.1005")
@@ -77,37 +77,37 @@ Partial Public Class RenameTool
                             MsgBox("Fehlende Eingabe!", MsgBoxStyle.Critical, "FehlerNr.1006")
                             Exit Sub
                         End If
-                        VorschauBoxOutput = Func_RB01(HMFolderName, ExtenSplit(ExtenSplit.Length - 1), HM_Ren_Error)
+                        VorschauBoxOutput = Func_RB01(HMFileName, ExtenSplit(ExtenSplit.Length - 1), HM_Ren_Error)
                     ElseIf RB2.Checked Then
                         ' String.Insert throws if the position is past the end. For "abc",
                         ' position 3 appends and position 4 is rejected here.
-                        If NumUDpos.Value > HMFolderName.Length Then
+                        If NumUDpos.Value > HMFileName.Length Then
                             MsgBox("Dateiname ist zu kurz", MsgBoxStyle.Critical, "FehlerNr.1007")
                             Exit Sub
                         End If
-                        VorschauBoxOutput = HMFolderName.Insert(NumUDpos.Value, TBzeichen.Text)
+                        VorschauBoxOutput = HMFileName.Insert(NumUDpos.Value, TBzeichen.Text)
                     ElseIf RB3.Checked Then
-                        VorschauBoxOutput = Func_RB03(HMFolderName, ExtenSplit(ExtenSplit.Length - 1), HM_Ren_Error)
+                        VorschauBoxOutput = Func_RB03(HMFileName, ExtenSplit(ExtenSplit.Length - 1), HM_Ren_Error)
                         If HM_Ren_Error = True Then Exit Sub
                     ElseIf RB4.Checked Then
-                        VorschauBoxOutput = Func_RB04(HMFolderName, ExtenSplit(ExtenSplit.Length - 1), SchleifenZaehler, HM_Ren_Error)
+                        VorschauBoxOutput = Func_RB04(HMFileName, ExtenSplit(ExtenSplit.Length - 1), SchleifenZaehler, HM_Ren_Error)
                         If HM_Ren_Error = True Then Exit Sub
                     ElseIf RB5.Checked Then
-                        VorschauBoxOutput = Func_RB05(HMFolderName, ExtenSplit(ExtenSplit.Length - 1), HM_Ren_Error)
+                        VorschauBoxOutput = Func_RB05(HMFileName, ExtenSplit(ExtenSplit.Length - 1), HM_Ren_Error)
                         If HM_Ren_Error = True Then Exit Sub
                     ElseIf RB6.Checked Then
-                        VorschauBoxOutput = Func_RB06(HMFolderName, ExtenSplit(ExtenSplit.Length - 1), HM_Ren_Error)
+                        VorschauBoxOutput = Func_RB06(HMFileName, ExtenSplit(ExtenSplit.Length - 1), HM_Ren_Error)
                     ElseIf RB7.Checked Then
-                        VorschauBoxOutput = Func_RB07(HMFolderName, ExtenSplit(ExtenSplit.Length - 1), HM_Ren_Error)
+                        VorschauBoxOutput = Func_RB07(HMFileName, ExtenSplit(ExtenSplit.Length - 1), HM_Ren_Error)
                         If HM_Ren_Error = True Then Exit Sub
                     ElseIf RB8.Checked Then
-                        VorschauBoxOutput = Func_RB08(HMFolderName, ExtenSplit(ExtenSplit.Length - 1), HM_Ren_Error)
+                        VorschauBoxOutput = Func_RB08(HMFileName, ExtenSplit(ExtenSplit.Length - 1), HM_Ren_Error)
                         If HM_Ren_Error = True Then Exit Sub
                     ElseIf RB9.Checked Then
-                        VorschauBoxOutput = Func_RB09(HMFolderName, ExtenSplit(ExtenSplit.Length - 1), HM_Ren_Error)
+                        VorschauBoxOutput = Func_RB09(HMFileName, ExtenSplit(ExtenSplit.Length - 1), HM_Ren_Error)
                         If HM_Ren_Error = True Then Exit Sub
                     ElseIf RB10.Checked Then
-                        VorschauBoxOutput = Func_RB10(HMFolderName, ExtenSplit(ExtenSplit.Length - 1), HM_Ren_Error)
+                        VorschauBoxOutput = Func_RB10(HMFileName, ExtenSplit(ExtenSplit.Length - 1), HM_Ren_Error)
                         If HM_Ren_Error = True Then Exit Sub
                     ElseIf RB11.Checked Then
                         VorschauBoxOutput = Func_RB11(QuellOrdner_temp, ExtenSplit(ExtenSplit.Length - 1), HM_Ren_Error)
@@ -175,27 +175,27 @@ Partial Public Class RenameTool
     Private Sub Read_Directory(ByVal Knoten As TreeNode)
         ' Methode zum hinzufügen von Knoten
         ' Ordner oberer Knoten
-        Dim Umsatz As DirectoryInfo
-        Dim Diverses As DirectoryInfo
+        Dim Unterordner As DirectoryInfo
+        Dim UnterUnterordner As DirectoryInfo
         Dim neuerKnoten As TreeNode
         ' The node's Tag must hold the full folder path as a string.
-        Dim modifiziererKnoten As DirectoryInfo = New DirectoryInfo(CType(Knoten.Tag, String))
+        Dim KnotenOrdner As DirectoryInfo = New DirectoryInfo(CType(Knoten.Tag, String))
         TVOrdner.BeginUpdate()
         Me.Cursor = Cursors.WaitCursor
 
         ' Children are rebuilt on every call, which also removes the placeholder added below.
         Knoten.Nodes.Clear()
         Try
-            For Each Umsatz In modifiziererKnoten.GetDirectories
-                neuerKnoten = Knoten.Nodes.Add(Umsatz.Name)
-                neuerKnoten.Tag = Umsatz.FullName
+            For Each Unterordner In KnotenOrdner.GetDirectories
+                neuerKnoten = Knoten.Nodes.Add(Unterordner.Name)
+                neuerKnoten.Tag = Unterordner.FullName
                 Try
 
                     ' At most one placeholder child is added, and only when the subfolder has
                     ' subfolders of its own. This lets the tree show an expand marker without
                     ' reading deeper levels.
-                    For Each Diverses In New DirectoryInfo(Umsatz.FullName).GetDirectories()
-                        neuerKnoten.Nodes.Add(modifiziererKnoten.Name)
+                    For Each UnterUnterordner In New DirectoryInfo(Unterordner.FullName).GetDirectories()
+                        neuerKnoten.Nodes.Add(KnotenOrdner.Name)
                         Exit For
                     Next
                 Catch
@@ -251,14 +251,14 @@ Partial Public Class RenameTool
     End Sub
 
     Public Sub ReadFiles(ByVal QuellOrdner As String)
-        Dim stemp As DirectoryInfo
-        Dim SFiles As FileInfo
+        Dim OrdnerInfo As DirectoryInfo
+        Dim Datei As FileInfo
 
         ' Set for the whole rebuild, including the select-all step, and cleared again at the end.
         HMCBall = True
 
         Try
-            stemp = New DirectoryInfo(QuellOrdner)
+            OrdnerInfo = New DirectoryInfo(QuellOrdner)
             LBFiles.Items.Clear()
             ArrFilename.Clear()
             ArrFilenameVorschau.Clear()
@@ -266,18 +266,18 @@ Partial Public Class RenameTool
             ' "[..]" is always item 0, so the file count below is Items.Count minus 1.
             LBFiles.Items.Add("[..]")
 
-            For Each SFiles In stemp.GetFiles
+            For Each Datei In OrdnerInfo.GetFiles
                 ' ArrFileExtension needs at least one entry, or no file is listed at all.
                 For ALoop As Integer = 0 To ArrFileExtension.Count - 1
                     ' With "*" or an empty filter, every file passes, whatever the extension list
                     ' holds.
                     If TBextension.Text.ToLower = "*" Or TBextension.Text.ToLower = Nothing Then
-                        LBFiles.Items.Add(SFiles.Name.ToString)
-                    ElseIf SFiles.Extension.ToLower = "." & ArrFileExtension(ALoop).ToString.ToLower Then
-                        LBFiles.Items.Add(SFiles.Name.ToString)
+                        LBFiles.Items.Add(Datei.Name.ToString)
+                    ElseIf Datei.Extension.ToLower = "." & ArrFileExtension(ALoop).ToString.ToLower Then
+                        LBFiles.Items.Add(Datei.Name.ToString)
                     End If
-                    ArrFilename.Add(SFiles.Name.ToString)
-                    ArrFilenameVorschau.Add(SFiles.Name.ToString)
+                    ArrFilename.Add(Datei.Name.ToString)
+                    ArrFilenameVorschau.Add(Datei.Name.ToString)
                 Next
             Next
 
