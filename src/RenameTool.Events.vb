@@ -236,10 +236,10 @@ Partial Public Class RenameTool
         RB1.Checked = True
     End Sub
     Private Sub TBInput_DoubleClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TBInput.DoubleClick
-        If TBInput.Text.ToString = HM_TBInput_Vorgabe.ToString Then
+        If TBInput.Text = HM_TBInput_Vorgabe Then
             TBInput.Text = Nothing
-        ElseIf TBInput.Text.ToString <> HM_TBInput_Vorgabe.ToString Then
-            TBInput.Text = HM_TBInput_Vorgabe.ToString
+        ElseIf TBInput.Text <> HM_TBInput_Vorgabe Then
+            TBInput.Text = HM_TBInput_Vorgabe
         End If
     End Sub
     Private Sub TBmoveToDir_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TBmoveToDir.TextChanged
@@ -256,7 +256,7 @@ Partial Public Class RenameTool
     Private Sub TB_Auto_Step_DoubleClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TB_Auto_Step.DoubleClick
         If TB_Auto_Step.Text = Nothing Then
             TB_Auto_Step.Text = HM_AutoStep_Vorgabe
-            If TBInput.Text = Nothing Then TBInput.Text = HM_TBInput_Vorgabe.ToString
+            If TBInput.Text = Nothing Then TBInput.Text = HM_TBInput_Vorgabe
         Else
             TB_Auto_Step.Text = Nothing
         End If
@@ -362,16 +362,13 @@ Partial Public Class RenameTool
 
     End Sub
     Private Sub TVOrdner_AfterCollapse(ByVal sender As System.Object, ByVal e As System.Windows.Forms.TreeViewEventArgs) Handles TVOrdner.AfterCollapse
-        Dim ss As TreeNode = e.Node
-        TVOrdner_Ordner_auswerten(ss)
+        TVOrdner_Ordner_auswerten(e.Node)
     End Sub
     Private Sub TVOrdner_AfterSelect(ByVal sender As System.Object, ByVal e As System.Windows.Forms.TreeViewEventArgs) Handles TVOrdner.AfterSelect
-        Dim ss As TreeNode = e.Node
-        TVOrdner_Ordner_auswerten(ss)
+        TVOrdner_Ordner_auswerten(e.Node)
     End Sub
     Private Sub TVOrdner_BeforeExpand(ByVal sender As Object, ByVal e As System.Windows.Forms.TreeViewCancelEventArgs) Handles TVOrdner.BeforeExpand
-        Dim ss As TreeNode = e.Node
-        Read_Directory(ss)
+        Read_Directory(e.Node)
     End Sub
     Private Sub TVOrdner_DoubleClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TVOrdner.DoubleClick
         ReadFiles(QuellOrdner)

@@ -33,24 +33,22 @@ Partial Public Class RenameTool
             MsgBox("Kein Umlaut ausgewählt!", vbOKOnly Or MsgBoxStyle.Critical, "FehlerNr.1022")
             HM_Error = True
         End If
-        Dim Rtmp As String
-        Rtmp = Filename
         If CBinv.Checked = False Then
-            If CBkae.Checked = True Then Rtmp = Rtmp.Replace("ae", "ä")
-            If CBkoe.Checked = True Then Rtmp = Rtmp.Replace("oe", "ö")
-            If CBkue.Checked = True Then Rtmp = Rtmp.Replace("ue", "ü")
-            If CBAe.Checked = True Then Rtmp = Rtmp.Replace("Ae", "Ä")
-            If CBOe.Checked = True Then Rtmp = Rtmp.Replace("Oe", "Ö")
-            If CBUe.Checked = True Then Rtmp = Rtmp.Replace("Ue", "Ü")
+            If CBkae.Checked = True Then Filename = Filename.Replace("ae", "ä")
+            If CBkoe.Checked = True Then Filename = Filename.Replace("oe", "ö")
+            If CBkue.Checked = True Then Filename = Filename.Replace("ue", "ü")
+            If CBAe.Checked = True Then Filename = Filename.Replace("Ae", "Ä")
+            If CBOe.Checked = True Then Filename = Filename.Replace("Oe", "Ö")
+            If CBUe.Checked = True Then Filename = Filename.Replace("Ue", "Ü")
         Else
-            If CBkae.Checked = True Then Rtmp = Rtmp.Replace("ä", "ae")
-            If CBkoe.Checked = True Then Rtmp = Rtmp.Replace("ö", "oe")
-            If CBkue.Checked = True Then Rtmp = Rtmp.Replace("ü", "ue")
-            If CBAe.Checked = True Then Rtmp = Rtmp.Replace("Ä", "Ae")
-            If CBOe.Checked = True Then Rtmp = Rtmp.Replace("Ö", "Oe")
-            If CBUe.Checked = True Then Rtmp = Rtmp.Replace("Ü", "Ue")
+            If CBkae.Checked = True Then Filename = Filename.Replace("ä", "ae")
+            If CBkoe.Checked = True Then Filename = Filename.Replace("ö", "oe")
+            If CBkue.Checked = True Then Filename = Filename.Replace("ü", "ue")
+            If CBAe.Checked = True Then Filename = Filename.Replace("Ä", "Ae")
+            If CBOe.Checked = True Then Filename = Filename.Replace("Ö", "Oe")
+            If CBUe.Checked = True Then Filename = Filename.Replace("Ü", "Ue")
         End If
-        Return Rtmp
+        Return Filename
     End Function
 
     Public Function Func_RB09(Filename As String, FileExtension As String, ByRef HM_Error As Boolean) As String
@@ -111,7 +109,7 @@ Partial Public Class RenameTool
     End Function
 
     Public Function Func_DateiDownload(DownloadVerzeichnis As String, LokalDateiname As String, DownloadWebUrl As String, WebDateiname As String, UpdateManual As Boolean, Dateigröße As Integer)
-        Dim Downloadsuccess As Object = False
+        Dim Downloadsuccess As Boolean = False
         Try
             For Errorchecker = 0 To 2
                 If File.Exists(DownloadVerzeichnis & LokalDateiname) Then File.Delete(DownloadVerzeichnis & LokalDateiname)
@@ -165,8 +163,7 @@ Partial Public Class RenameTool
     End Function
 
     Public Function Func_PRGUpdate(UpdateWebURL As String, UpdateManual As Boolean, UpdateDone As Boolean, Filesize As Integer)
-        Dim NameMainApp As String = My.Application.Info.DirectoryPath & "\"
-        Dim PrgDateiname As String = Application.ExecutablePath.Remove(0, NameMainApp.Length)
+        Dim PrgDateiname As String = Application.ExecutablePath.Remove(0, AppPath.Length)
         Dim NameMainApplication As String = My.Application.Info.AssemblyName
 
         Dim PrgNameTeile() As String = PrgDateiname.Split(".")
@@ -176,21 +173,21 @@ Partial Public Class RenameTool
         Dim HM_Version() As String = {"V", My.Application.Info.Version.Major.ToString, My.Application.Info.Version.Minor.ToString, My.Application.Info.Version.Build.ToString}
         Dim FileZ As String = PrgDateiname.Remove(PrgDateiname.Length - PrgNameTeile(PrgNameTeile.Length - 1).Length - 1, PrgNameTeile(PrgNameTeile.Length - 1).Length + 1) & "-update." & PrgNameTeile(PrgNameTeile.Length - 1).ToLower
         Dim FileH As String = PrgDateiname.Remove(PrgDateiname.Length - PrgNameTeile(PrgNameTeile.Length - 1).Length - 1, PrgNameTeile(PrgNameTeile.Length - 1).Length + 1) & "." & PrgNameTeile(PrgNameTeile.Length - 1).ToLower
-        Dim Updatesuccess As Object = False
+        Dim Updatesuccess As Boolean = False
 
         Try
             If UpdateDone = True Then
 
-                If File.Exists(NameMainApp & "Update.done") Then
-                    File.Delete(NameMainApp & "Update.done")
-                    If File.Exists(NameMainApp & FileZ) = False And File.Exists(NameMainApp & "Update.done") = False Then
+                If File.Exists(AppPath & "Update.done") Then
+                    File.Delete(AppPath & "Update.done")
+                    If File.Exists(AppPath & FileZ) = False And File.Exists(AppPath & "Update.done") = False Then
                         MsgBox("Update auf neue Version " & Version & " Build: " & HM_Version(3) & " erfolgreich beendet", vbOKOnly Or vbInformation, Title:=Nothing)
                         Updatesuccess = True
                     End If
                 Else
-                    If File.Exists(NameMainApp & FileZ) = True Or File.Exists(NameMainApp & "Update.bat") = True Then
+                    If File.Exists(AppPath & FileZ) = True Or File.Exists(AppPath & "Update.bat") = True Then
                         MsgBox("Achtung! Das letzte Update wurde leider nicht erfolgreich abgeschlossen!" & vbCrLf _
-                               & "Bitte beenden Sie das " & NameMainApplication & " und starten die Update.bat im Ordner:" & vbCrLf & NameMainApp, vbOKOnly Or MsgBoxStyle.Critical, "FehlerNr.1028")
+                               & "Bitte beenden Sie das " & NameMainApplication & " und starten die Update.bat im Ordner:" & vbCrLf & AppPath, vbOKOnly Or MsgBoxStyle.Critical, "FehlerNr.1028")
                         ' The update files stay for the Update.bat that the message names.
                         GoTo KeepUpdateFiles
                     End If
@@ -198,9 +195,9 @@ Partial Public Class RenameTool
 
             ElseIf UpdateWebURL <> Nothing And Filesize <> 0 Then
 
-                If Func_DateiDownload(NameMainApp, "version.txt", UpdateWebURL, "version.txt", UpdateManual, 5) Then
+                If Func_DateiDownload(AppPath, "version.txt", UpdateWebURL, "version.txt", UpdateManual, 5) Then
 
-                    Dim HM_Online_Version() As String = My.Computer.FileSystem.ReadAllText(NameMainApp & "version.txt").Split(".")
+                    Dim HM_Online_Version() As String = My.Computer.FileSystem.ReadAllText(AppPath & "version.txt").Split(".")
                     Select Case HM_Online_Version.Length
                         Case > 4
                             If Val(HM_Online_Version(1)) > Val(HM_Version(1)) Or
@@ -236,26 +233,26 @@ Partial Public Class RenameTool
 
                     If HM_Update = True Then
                         If MsgBox(UpdateMessage, MsgBoxStyle.Question Or MsgBoxStyle.YesNo, Nothing) = MsgBoxResult.Yes Then
-                            If Func_DateiDownload(NameMainApp, FileZ, UpdateWebURL, FileEXE, UpdateManual, Filesize) Then
-                                If File.Exists(NameMainApp & "Update.bat") Then File.Delete(NameMainApp & "Update.bat")
+                            If Func_DateiDownload(AppPath, FileZ, UpdateWebURL, FileEXE, UpdateManual, Filesize) Then
+                                If File.Exists(AppPath & "Update.bat") Then File.Delete(AppPath & "Update.bat")
 
-                                Dim Laufwerk As String = NameMainApp.Remove(3, NameMainApp.Length - 3)
-                                Dim OrdnerPfad As String = NameMainApp.Remove(0, 3)
+                                Dim Laufwerk As String = AppPath.Remove(3, AppPath.Length - 3)
+                                Dim OrdnerPfad As String = AppPath.Remove(0, 3)
                                 Dim writer As New StreamWriter(Laufwerk & OrdnerPfad & "update.bat", False)
                                 writer.WriteLine("@echo off")
                                 writer.WriteLine("echo starte Update bitte warten...")
                                 writer.WriteLine("ping localhost -n 5 >nul")
-                                writer.WriteLine("ren " & Laufwerk & Chr(34) & OrdnerPfad & Chr(34) & FileH & " Update.done")
-                                writer.WriteLine("ren " & Laufwerk & Chr(34) & OrdnerPfad & Chr(34) & FileZ & " " & FileH)
-                                writer.WriteLine("start " & Laufwerk & Chr(34) & OrdnerPfad & Chr(34) & FileH)
-                                writer.WriteLine("del " & Laufwerk & Chr(34) & OrdnerPfad & Chr(34) & "update.bat")
+                                writer.WriteLine("ren " & Laufwerk & ControlChars.Quote & OrdnerPfad & ControlChars.Quote & FileH & " Update.done")
+                                writer.WriteLine("ren " & Laufwerk & ControlChars.Quote & OrdnerPfad & ControlChars.Quote & FileZ & " " & FileH)
+                                writer.WriteLine("start " & Laufwerk & ControlChars.Quote & OrdnerPfad & ControlChars.Quote & FileH)
+                                writer.WriteLine("del " & Laufwerk & ControlChars.Quote & OrdnerPfad & ControlChars.Quote & "update.bat")
                                 writer.Close()
                                 Shell(Laufwerk & OrdnerPfad & "update.bat", vbMinimizedFocus)
                                 Application.Exit()
                                 GoTo KeepUpdateFiles
                             Else
-                                If File.Exists(NameMainApp & FileZ) Then File.Delete(NameMainApp & FileZ)
-                                If File.Exists(NameMainApp & "version.txt") Then File.Delete(NameMainApp & "version.txt")
+                                If File.Exists(AppPath & FileZ) Then File.Delete(AppPath & FileZ)
+                                If File.Exists(AppPath & "version.txt") Then File.Delete(AppPath & "version.txt")
                                 MsgBox("Achtung Fehler bei Update!", vbOKOnly Or MsgBoxStyle.Critical, "FehlerNr.1029")
                             End If
                         End If
@@ -278,9 +275,9 @@ Partial Public Class RenameTool
             If UpdateManual = True Then MsgBox(ex.Message, vbOKOnly Or MsgBoxStyle.Exclamation, "FehlerNr.1030")
         End Try
 
-        If File.Exists(NameMainApp & "version.txt") Then File.Delete(NameMainApp & "version.txt")
-        If File.Exists(NameMainApp & FileZ) Then File.Delete(NameMainApp & FileZ)
-        If File.Exists(NameMainApp & "Update.bat") Then File.Delete(NameMainApp & "Update.bat")
+        If File.Exists(AppPath & "version.txt") Then File.Delete(AppPath & "version.txt")
+        If File.Exists(AppPath & FileZ) Then File.Delete(AppPath & FileZ)
+        If File.Exists(AppPath & "Update.bat") Then File.Delete(AppPath & "Update.bat")
 
 KeepUpdateFiles:
         Return Updatesuccess
@@ -355,11 +352,8 @@ KeepUpdateFiles:
                 Next
 
                 Dim di As New IO.DirectoryInfo(strFolderLast)
-                Dim aryFi As IO.DirectoryInfo() = di.GetDirectories()
-                Dim Fi As IO.DirectoryInfo
-
-                For Each Fi In aryFi
-                    ArrFolderLast.Add(Fi.Name)
+                For Each Unterordner As IO.DirectoryInfo In di.GetDirectories()
+                    ArrFolderLast.Add(Unterordner.Name)
                 Next
             End If
 

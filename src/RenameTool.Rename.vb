@@ -71,7 +71,7 @@ Partial Public Class RenameTool
                         End If
                         ' Every file gets the same fixed name, so from the second file on the
                         ' duplicate prompt below appears.
-                        VorschauBoxOutput = TBDateiname.Text.ToString
+                        VorschauBoxOutput = TBDateiname.Text
                     ElseIf RB1.Checked Then
                         If TBInput.Text = Nothing Then
                             MsgBox("Fehlende Eingabe!", MsgBoxStyle.Critical, "FehlerNr.1006")
@@ -272,12 +272,12 @@ Partial Public Class RenameTool
                     ' With "*" or an empty filter, every file passes, whatever the extension list
                     ' holds.
                     If TBextension.Text.ToLower = "*" Or TBextension.Text.ToLower = Nothing Then
-                        LBFiles.Items.Add(Datei.Name.ToString)
-                    ElseIf Datei.Extension.ToLower = "." & ArrFileExtension(ALoop).ToString.ToLower Then
-                        LBFiles.Items.Add(Datei.Name.ToString)
+                        LBFiles.Items.Add(Datei.Name)
+                    ElseIf Datei.Extension.ToLower = "." & ArrFileExtension(ALoop).ToLower Then
+                        LBFiles.Items.Add(Datei.Name)
                     End If
-                    ArrFilename.Add(Datei.Name.ToString)
-                    ArrFilenameVorschau.Add(Datei.Name.ToString)
+                    ArrFilename.Add(Datei.Name)
+                    ArrFilenameVorschau.Add(Datei.Name)
                 Next
             Next
 

@@ -11,10 +11,7 @@ Partial Public Class RenameTool
     Private Sub XMLReader()
         Dim xmlReader As System.Xml.XmlTextReader = Nothing
         Try
-            ' The reader always opens "\RTSettings.xml" under AppPath, while XMLWriter uses
-            ' AppPath & SettingFileName, so saved settings load back only when SettingFileName
-            ' holds that same name.
-            xmlReader = New System.Xml.XmlTextReader(AppPath & "\RTSettings.xml")
+            xmlReader = New System.Xml.XmlTextReader(AppPath & SettingFileName)
             ' With no resolver, external DTDs or entities named in the file are not fetched.
             xmlReader.XmlResolver = Nothing
             While xmlReader.Read
@@ -277,11 +274,9 @@ Partial Public Class RenameTool
         Dim AuswahlRB As Integer
         Try
             RadioButtonAuswerten(AuswahlRB)
-            Dim Encodierung As UnicodeEncoding
             ' UnicodeEncoding writes UTF-16 little-endian with a byte order mark, which
             ' XmlTextReader detects when reading.
-            Encodierung = New UnicodeEncoding()
-            Dim xmlWriter As XmlTextWriter = New XmlTextWriter(AppPath & SettingFileName, Encodierung)
+            Dim xmlWriter As XmlTextWriter = New XmlTextWriter(AppPath & SettingFileName, New UnicodeEncoding())
             xmlWriter.Formatting = Formatting.Indented
             xmlWriter.Indentation = 4
             xmlWriter.WriteStartDocument()
@@ -343,10 +338,10 @@ Partial Public Class RenameTool
         ' replaces "a" with "x" and then "b" with "y".
         If (TBInput.Text.Contains(":") = True) Then
             Dim InputArray As String()
-            InputArray = TBInput.Text.ToString.Split(CType(":", Char))
+            InputArray = TBInput.Text.Split(":"c)
             If TBoutput.Text.Contains(":") = True Then
                 Dim OutPutArray As String()
-                OutPutArray = TBoutput.Text.ToString.Split(CType(":", Char))
+                OutPutArray = TBoutput.Text.Split(":"c)
                 ' If the two lists differ in length, nothing is replaced and the function returns
                 ' Nothing.
                 If InputArray.Length = OutPutArray.Length And OutPutArray.Length > 0 Then
@@ -354,7 +349,7 @@ Partial Public Class RenameTool
                         ' Replacements run in sequence, so later pieces also act on earlier
                         ' output. For example, "a:b" to "b:c" turns "ab" into "bb" and then into
                         ' "cc".
-                        If InputArray(Count) <> "" Then Filename = Filename.Replace(InputArray(Count).ToString, OutPutArray(Count).ToString)
+                        If InputArray(Count) <> "" Then Filename = Filename.Replace(InputArray(Count), OutPutArray(Count))
                     Next
                     Func_RB01_result = Filename
                 End If
@@ -362,14 +357,14 @@ Partial Public Class RenameTool
                 ' An output without a colon replaces every input piece with the same text. Empty
                 ' pieces, such as the one after a trailing colon, replace nothing.
                 For Count = 0 To InputArray.Length - 1
-                    If InputArray(Count) <> "" Then Filename = Filename.Replace(InputArray(Count).ToString, TBoutput.Text.ToString)
+                    If InputArray(Count) <> "" Then Filename = Filename.Replace(InputArray(Count), TBoutput.Text)
                 Next
                 Func_RB01_result = Filename
             End If
         Else
             ' String.Replace throws ArgumentException for an empty search text, so EditFileName stops
             ' at an empty input box before this.
-            Func_RB01_result = Filename.Replace(TBInput.Text.ToString, TBoutput.Text.ToString)
+            Func_RB01_result = Filename.Replace(TBInput.Text, TBoutput.Text)
         End If
         Func_RB01 = Func_RB01_result
     End Function
@@ -377,7 +372,6 @@ Partial Public Class RenameTool
 
 #Region "löschen bis Ende RB03"
     Public Function Func_RB03(ByVal Filename As String, ByVal FileExtension As String, ByRef HM_Error As Boolean) As String
-        Dim Func_RB03_result As String
         If CBdelall.Checked = True Then
             ' This mode uses NumUDstart, not the numbering start NumUDnrstart. For example,
             ' "Episode01" with start 7 keeps "Episode".
@@ -388,9 +382,9 @@ Partial Public Class RenameTool
             End If
             If CBfileExt.Checked = True Then
                 ' Only in delete-to-end mode can the extension be appended again.
-                Func_RB03_result = Filename.Remove(Convert.ToInt32(NumUDstart.Value), Convert.ToInt32(Filename.Length - NumUDstart.Value)) & "." & FileExtension
+                Return Filename.Remove(Convert.ToInt32(NumUDstart.Value), Convert.ToInt32(Filename.Length - NumUDstart.Value)) & "." & FileExtension
             Else
-                Func_RB03_result = Filename.Remove(Convert.ToInt32(NumUDstart.Value), Convert.ToInt32(Filename.Length - NumUDstart.Value))
+                Return Filename.Remove(Convert.ToInt32(NumUDstart.Value), Convert.ToInt32(Filename.Length - NumUDstart.Value))
             End If
         Else
             ' Removes NumUDlang characters from NumUDstart. For example, "ABCDEFG" with start 2
@@ -400,9 +394,8 @@ Partial Public Class RenameTool
                 HM_Error = True
                 Return Nothing
             End If
-            Func_RB03_result = Filename.Remove(Convert.ToInt32(NumUDstart.Value), Convert.ToInt32(NumUDlang.Value))
+            Return Filename.Remove(Convert.ToInt32(NumUDstart.Value), Convert.ToInt32(NumUDlang.Value))
         End If
-        Func_RB03 = Func_RB03_result
     End Function
 #End Region
 
@@ -470,11 +463,11 @@ Partial Public Class RenameTool
         End If
         ' Every occurrence of "." & FileExtension is removed, not only the one at the end.
         Dim Satz As String = Trim(Filename.Replace("." & FileExtension, ""))
-        Dim SatzArray As String() = Satz.Split(CType(" ", Char))
+        Dim SatzArray As String() = Satz.Split(" "c)
         ' 255 marks "no season/episode code found".
         Dim CountNr As Integer = 255
         If SatzArray.Length <= 1 Then
-            SatzArray = Satz.Split(CType("-", Char))
+            SatzArray = Satz.Split("-"c)
         End If
         If SatzArray.Length > 1 Then
             For Count = 0 To SatzArray.Length - 1
@@ -564,7 +557,7 @@ Partial Public Class RenameTool
                     ' piece after it got its letter with the moved text.
                     For Count = 1 To SatzArray.Length - 1
                         If Not Count = CountNr And Not Count = CountNr + 1 Then
-                            SatzArray(Count) = TBautoformatS.Text.ToLower & SatzArray(Count).ToString
+                            SatzArray(Count) = TBautoformatS.Text.ToLower & SatzArray(Count)
                         End If
                     Next
                 End If
