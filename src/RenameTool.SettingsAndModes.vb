@@ -22,59 +22,41 @@ Partial Public Class RenameTool
                                 Try
                                     Select Case xmlReader.Name
                                         Case "CB_Alles_Auswählen"
-                                            If True Then
-                                                ' VB converts the text "True"/"False" to Boolean,
-                                                ' which is how XMLWriter stores Checked. Other text
-                                                ' throws InvalidCastException.
-                                                CBsetall.Checked = xmlReader.Value
-                                                Exit Select
-                                            End If
+                                            ' VB converts the text "True"/"False" to Boolean,
+                                            ' which is how XMLWriter stores Checked. Other text
+                                            ' throws InvalidCastException.
+                                            CBsetall.Checked = xmlReader.Value
 
                                         Case "CB_Auto_Step"
-                                            If True Then
-                                                CB_Auto_Step.Checked = xmlReader.Value
-                                                Exit Select
-                                            End If
+                                            CB_Auto_Step.Checked = xmlReader.Value
 
                                         Case "TB_Auto_Step"
-                                            If True Then
-                                                ' Comparing with Nothing in VB treats Nothing as "",
-                                                ' so an empty attribute keeps the current value.
-                                                If Not xmlReader.Value = Nothing Then
-                                                    HM_AutoStep_Vorgabe = xmlReader.Value
-                                                End If
-                                                ' TB_Auto_Step is shown only if CB_Auto_Step was
-                                                ' already read from the file, which depends on
-                                                ' XMLWriter writing CB_Auto_Step before
-                                                ' TB_Auto_Step. Keep that attribute order.
-                                                If CB_Auto_Step.Checked = True Then
-                                                    TB_Auto_Step.Text = HM_AutoStep_Vorgabe
-                                                End If
-                                                Exit Select
+                                            ' Comparing with Nothing in VB treats Nothing as "",
+                                            ' so an empty attribute keeps the current value.
+                                            If Not xmlReader.Value = Nothing Then
+                                                HM_AutoStep_Vorgabe = xmlReader.Value
+                                            End If
+                                            ' TB_Auto_Step is shown only if CB_Auto_Step was
+                                            ' already read from the file, which depends on
+                                            ' XMLWriter writing CB_Auto_Step before
+                                            ' TB_Auto_Step. Keep that attribute order.
+                                            If CB_Auto_Step.Checked = True Then
+                                                TB_Auto_Step.Text = HM_AutoStep_Vorgabe
                                             End If
 
                                         Case "TB_Input"
-                                            If True Then
-                                                If Not xmlReader.Value = Nothing Then
-                                                    TBInput.Text = xmlReader.Value
-                                                End If
-                                                Exit Select
+                                            If Not xmlReader.Value = Nothing Then
+                                                TBInput.Text = xmlReader.Value
                                             End If
 
                                         Case "TB_Output"
-                                            If True Then
-                                                If Not xmlReader.Value = Nothing Then
-                                                    TBoutput.Text = xmlReader.Value
-                                                End If
-                                                Exit Select
+                                            If Not xmlReader.Value = Nothing Then
+                                                TBoutput.Text = xmlReader.Value
                                             End If
 
                                         Case "TB_Zeichen"
-                                            If True Then
-                                                If Not xmlReader.Value = Nothing Then
-                                                    TBzeichen.Text = xmlReader.Value
-                                                End If
-                                                Exit Select
+                                            If Not xmlReader.Value = Nothing Then
+                                                TBzeichen.Text = xmlReader.Value
                                             End If
 
 
@@ -82,155 +64,92 @@ Partial Public Class RenameTool
                                         ' and XMLWriter stores the same value under both names.
                                         ' Whichever is read last wins.
                                         Case "NumUD_Pos"
-                                            If True Then
-                                                NumUDnrpos.Value = xmlReader.Value
-                                                Exit Select
-                                            End If
+                                            NumUDnrpos.Value = xmlReader.Value
 
                                         ' Num_UD_Start and Num_UD_Nr_Start both set NumUDnrstart,
                                         ' so the later attribute wins.
                                         Case "Num_UD_Start"
-                                            If True Then
-                                                NumUDnrstart.Value = xmlReader.Value
-                                                Exit Select
-                                            End If
+                                            NumUDnrstart.Value = xmlReader.Value
 
                                         Case "Num_UD_Lang"
-                                            If True Then
-                                                NumUDlang.Value = xmlReader.Value
-                                                Exit Select
-                                            End If
+                                            NumUDlang.Value = xmlReader.Value
 
 
                                         Case "CB_DEL_All"
-                                            If True Then
-                                                CBdelall.Checked = xmlReader.Value
-                                                Exit Select
-                                            End If
+                                            CBdelall.Checked = xmlReader.Value
 
 
                                         Case "CB_File_Ext"
-                                            If True Then
-                                                CBfileExt.Checked = xmlReader.Value
-                                                Exit Select
-                                            End If
+                                            CBfileExt.Checked = xmlReader.Value
 
                                         Case "Num_UD_Nr_Start"
-                                            If True Then
-                                                NumUDnrstart.Value = xmlReader.Value
-                                                Exit Select
-                                            End If
+                                            NumUDnrstart.Value = xmlReader.Value
 
                                         Case "Num_UD_Nr_Position"
-                                            If True Then
-                                                NumUDnrpos.Value = xmlReader.Value
-                                                Exit Select
-                                            End If
+                                            NumUDnrpos.Value = xmlReader.Value
 
                                         Case "CB_F_Null"
-                                            If True Then
-                                                CBfNull.Checked = xmlReader.Value
-                                                Exit Select
-                                            End If
+                                            CBfNull.Checked = xmlReader.Value
 
                                         Case "TB_AutoFormatT1"
-                                            If True Then
-                                                If Not xmlReader.Value = Nothing Then
-                                                    TBautoformatT1.Text = xmlReader.Value
-                                                End If
-                                                Exit Select
+                                            If Not xmlReader.Value = Nothing Then
+                                                TBautoformatT1.Text = xmlReader.Value
                                             End If
 
                                         Case "TB_AutoFormatT2"
-                                            If True Then
-                                                If Not xmlReader.Value = Nothing Then
-                                                    TBautoformatT2.Text = xmlReader.Value
-                                                End If
-                                                Exit Select
+                                            If Not xmlReader.Value = Nothing Then
+                                                TBautoformatT2.Text = xmlReader.Value
                                             End If
 
                                         Case "TB_AutoFormatS"
-                                            If True Then
-                                                If Not xmlReader.Value = Nothing Then
-                                                    TBautoformatS.Text = xmlReader.Value
-                                                End If
-                                                Exit Select
+                                            If Not xmlReader.Value = Nothing Then
+                                                TBautoformatS.Text = xmlReader.Value
                                             End If
 
                                         Case "TB_AutoFormatE"
-                                            If True Then
-                                                If Not xmlReader.Value = Nothing Then
-                                                    TBautoformatE.Text = xmlReader.Value
-                                                End If
-                                                Exit Select
+                                            If Not xmlReader.Value = Nothing Then
+                                                TBautoformatE.Text = xmlReader.Value
                                             End If
 
 
                                         Case "TB_Zeichenfolge"
-                                            If True Then
-                                                If Not xmlReader.Value = Nothing Then
-                                                    TBzeichenfolge.Text = xmlReader.Value
-                                                End If
-                                                Exit Select
+                                            If Not xmlReader.Value = Nothing Then
+                                                TBzeichenfolge.Text = xmlReader.Value
                                             End If
 
 
                                         Case "TB_FilenameTXT"
-                                            If True Then
-                                                If Not xmlReader.Value = Nothing Then
-                                                    TBfilenameTXT.Text = xmlReader.Value
-                                                End If
-                                                Exit Select
+                                            If Not xmlReader.Value = Nothing Then
+                                                TBfilenameTXT.Text = xmlReader.Value
                                             End If
 
                                         Case "TB_MoveToDir"
-                                            If True Then
-                                                If Not xmlReader.Value = Nothing Then
-                                                    TBmoveToDir.Text = xmlReader.Value
-                                                End If
-                                                Exit Select
+                                            If Not xmlReader.Value = Nothing Then
+                                                TBmoveToDir.Text = xmlReader.Value
                                             End If
 
                                         Case "StartOrdner"
-                                            If True Then
-                                                ' Only an existing folder is taken. Otherwise
-                                                ' StartUpPath keeps its value. The trailing
-                                                ' backslash XMLWriter adds does not affect
-                                                ' Directory.Exists.
-                                                If IO.Directory.Exists(xmlReader.Value) = True Then
-                                                    StartUpPath = xmlReader.Value
-                                                End If
-                                                Exit Select
+                                            ' Only an existing folder is taken. Otherwise
+                                            ' StartUpPath keeps its value. The trailing
+                                            ' backslash XMLWriter adds does not affect
+                                            ' Directory.Exists.
+                                            If IO.Directory.Exists(xmlReader.Value) = True Then
+                                                StartUpPath = xmlReader.Value
                                             End If
 
                                         Case "RB_Index"
-                                            If True Then
-                                                SetRadioButton(CInt(xmlReader.Value))
-                                                Exit Select
-                                            End If
+                                            SetRadioButton(CInt(xmlReader.Value))
 
 
                                         Case "CB_FileExt_UpLow"
-                                            If True Then
-                                                CB_FileExt_UpLow.Checked = xmlReader.Value
-                                                Exit Select
-                                            End If
+                                            CB_FileExt_UpLow.Checked = xmlReader.Value
 
                                         Case "CB_ProperCase"
-                                            If True Then
-                                                CB_ProperCase.Checked = xmlReader.Value
-                                                Exit Select
-                                            End If
+                                            CB_ProperCase.Checked = xmlReader.Value
                                         Case "CB_del_inpFolder"
-                                            If True Then
-                                                CB_del_inpFolder.Checked = xmlReader.Value
-                                                Exit Select
-                                            End If
+                                            CB_del_inpFolder.Checked = xmlReader.Value
                                         Case "CB_MoveToDir"
-                                            If True Then
-                                                CBmoveTo.Checked = xmlReader.Value
-                                                Exit Select
-                                            End If
+                                            CBmoveTo.Checked = xmlReader.Value
                                         Case "TB_File_Ext"
                                             If Not xmlReader.Value = Nothing Then
                                                 TBextension.Text = xmlReader.Value
